@@ -17,19 +17,9 @@ Public Class DownloadServer
         Server.Start()
     End Sub
 
-    Public Sub [Stop]()
-        Listener.Stop()
-    End Sub
-
     Private Sub Serve()
         Do
-            Dim Client As TcpClient
-            Try
-                Client = Listener.AcceptTcpClient()
-            Catch ex As SocketException
-                'Stopped.
-                Exit Sub
-            End Try
+            Dim Client As TcpClient = Listener.AcceptTcpClient()
             Try
                 Using Client
                     Answer(Client.GetStream())

@@ -96,14 +96,14 @@ Public Class Folder_Axe
         rtxtLog.AppendText(vbNewLine & "> " & Line)
         If ErrorLine = True Then
             ' Searching in reverse finds the copy that was just appended rather than an earlier
-            ' identical line. Find leaves that text selected, so only it turns red and becomes
-            ' protected.
-            rtxtLog.SelectionStart = rtxtLog.Find(Line, RichTextBoxFinds.Reverse)
+            ' identical line. Select marks that text, so only it turns red and becomes protected.
+            rtxtLog.Select(rtxtLog.Find(Line, RichTextBoxFinds.Reverse), Line.Length)
             rtxtLog.SelectionColor = Color.Red
             rtxtLog.SelectionProtected = True
         End If
-        'Now scroll down to the end.
+        'Now scroll down to the end, where the next line starts in the log's own colour.
         rtxtLog.SelectionStart = rtxtLog.Text.Length
+        rtxtLog.SelectionColor = rtxtLog.ForeColor
     End Sub
 
     Public Sub CheckVersion()

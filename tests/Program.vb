@@ -5,10 +5,11 @@
 Public Class Program
     Implements IDisposable
 
-    Shared ReadOnly Downloads As String = NewFolder()
-    Shared ReadOnly Browser As String = Path.GetTempFileName()
+    'The download server's folder and the browser's record, kept beside the tests' build.
+    Shared ReadOnly Downloads As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "downloads")
+    Shared ReadOnly Browser As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "browsed.txt")
 
-    Public ReadOnly Thread As Thread
+    Public ReadOnly MainThread As Thread
     Public ReadOnly Form As Folder_Axe.Folder_Axe
     Private ReadOnly Folders As New List(Of String)
 
@@ -31,23 +32,33 @@ Public Class Program
         If NewestVersion Is Nothing Then File.Delete(Versions) Else File.WriteAllText(Versions, NewestVersion & vbLf)
         File.WriteAllText(Browser, "")
         Dim Before = Application.OpenForms.OfType(Of Folder_Axe.Folder_Axe).ToList()
-        Thread = New Thread(Sub() GetType(Folder_Axe.Folder_Axe).Assembly.EntryPoint.Invoke(Nothing, {New String() {}}))
-        Thread.SetApartmentState(ApartmentState.STA)
-        Thread.Start()
+        MainThread = New Thread(Sub() GetType(Folder_Axe.Folder_Axe).Assembly.EntryPoint.Invoke(Nothing, {New String() {}}))
+        MainThread.SetApartmentState(ApartmentState.STA)
+        MainThread.Start()
         Dim Deadline = DateTime.Now.AddSeconds(30)
         Do Until (Form IsNot Nothing AndAlso Form.IsHandleCreated) OrElse DateTime.Now > Deadline
             Thread.Sleep(100)
             Form = Application.OpenForms.OfType(Of Folder_Axe.Folder_Axe).Except(Before).FirstOrDefault()
         Loop
+        'The download pumps messages, so the version check is waited for before the test goes on.
+        WaitFor(Function() Not Form.rtxtLog.Text.EndsWith("Checking for new version..."))
     End Sub
 
-    'Runs on the program's own thread.
+    'Waits, up to ten seconds, until Probe holds on the program's thread.
+    Public Sub WaitFor(Probe As Func(Of Boolean))
+        Dim Deadline = DateTime.Now.AddSeconds(10)
+        Do Until Run(Probe) OrElse DateTime.Now > Deadline
+            Thread.Sleep(100)
+        Loop
+    End Sub
+
+    'Runs on the program's own thread: Mono's BeginInvoke always posts there, where its Invoke may not.
     Public Function Run(Of T)(Job As Func(Of T)) As T
-        Return Form.Invoke(Job)
+        Return Form.EndInvoke(Form.BeginInvoke(Job))
     End Function
 
     Public Sub Run(Job As Action)
-        Form.Invoke(Job)
+        Form.EndInvoke(Form.BeginInvoke(Job))
     End Sub
 
     Public ReadOnly Property Log As String
@@ -64,10 +75,10 @@ Public Class Program
                    End Function)
     End Function
 
-    'The URLs that the browser stand-in was given, waiting a little for the first.
-    Public Function Browsed() As String()
+    'The URLs that the browser stand-in was given, waiting a little for Count of them.
+    Public Function Browsed(Optional Count As Integer = 1) As String()
         Dim Deadline = DateTime.Now.AddSeconds(10)
-        Do Until File.ReadAllText(Browser) <> "" OrElse DateTime.Now > Deadline
+        Do Until File.ReadAllLines(Browser).Length >= Count OrElse DateTime.Now > Deadline
             Thread.Sleep(100)
         Loop
         Return File.ReadAllLines(Browser)
@@ -78,17 +89,60 @@ Public Class Program
         Link.GetType().GetMethod("OnLinkClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Link, {Args})
     End Sub
 
+    'Pastes Folder's path from the clipboard, as the user does.
+    Public Sub Choose(Folder As String)
+        Run(Sub()
+                Clipboard.SetText(Folder)
+                Form.btnPaste.PerformClick()
+            End Sub)
+    End Sub
+
+    'Picks the split type's tab, lets Fill set its options, and clicks Split!
+    Public Sub Split(Tab As TabPage, Optional Fill As Action = Nothing)
+        Run(Sub()
+                Form.tbcSplitType.SelectedTab = Tab
+                If Fill IsNot Nothing Then Fill()
+                Form.btnSplit.PerformClick()
+            End Sub)
+    End Sub
+
+    'A new folder holding the named files, one byte each; it is removed with the program.
+    Public Function MakeFolder(ParamArray Names() As String) As String
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), "FolderAxeTest-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Folder)
+        Folders.Add(Folder)
+        For Each Name In Names
+            File.WriteAllText(Path.Combine(Folder, Name), "x")
+        Next
+        Return Folder
+    End Function
+
+    'Gives the files of Folder these lengths in the order the program lists them; returns their names in that order.
+    Public Shared Function ListOrder(Folder As String, ParamArray Lengths() As Integer) As String()
+        Dim Files() As String = FileIO.FileSystem.GetFiles(Folder).ToArray()
+        For I = 0 To Files.Length - 1
+            File.WriteAllBytes(Files(I), New Byte(Lengths(I) - 1) {})
+        Next
+        Return Files.Select(Function(F) Path.GetFileName(F)).ToArray()
+    End Function
+
+    'Where each file of Folder is now: the name of its subfolder, or "" at the top.
+    Public Shared Function Placed(Folder As String) As Dictionary(Of String, String)
+        Return Directory.GetFiles(Folder, "*", SearchOption.AllDirectories).ToDictionary(
+            Function(F) Path.GetFileName(F),
+            Function(F) If(Path.GetDirectoryName(F) = Folder, "", Path.GetFileName(Path.GetDirectoryName(F))))
+    End Function
+
+    'The names of Folder's subfolders, sorted.
+    Public Shared Function Subfolders(Folder As String) As String()
+        Return Directory.GetDirectories(Folder).Select(Function(D) Path.GetFileName(D)).OrderBy(Function(N) N, StringComparer.Ordinal).ToArray()
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
-        If Form IsNot Nothing AndAlso Thread.IsAlive Then Form.BeginInvoke(Sub() Form.Close())
-        Thread.Join(10000)
+        If Form IsNot Nothing AndAlso MainThread.IsAlive Then Form.BeginInvoke(Sub() Form.Close())
+        MainThread.Join(10000)
         For Each Folder In Folders
             Directory.Delete(Folder, True)
         Next
     End Sub
-
-    Shared Function NewFolder() As String
-        Dim Folder As String = Path.Combine(Path.GetTempPath(), "FolderAxeTest-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(Folder)
-        Return Folder
-    End Function
 End Class

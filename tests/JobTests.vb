@@ -1,8 +1,6 @@
 'One test for each job of ../shared/jobs.md, through the program's own start, controls and handlers.
 Public Class JobTests
 
-    Const MB As Integer = 1048576
-
     <Fact>
     Public Sub StartOpensTheMainWindowAndLogsTheStart()
         Using P As New Program()

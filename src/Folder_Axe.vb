@@ -521,9 +521,8 @@ Public Class Folder_Axe
         Select Case BySSortMode
             Case "Normal"
                 Dim FP As String
-                ' Precondition: every file must be smaller than BySSize. A file that can't fit
-                ' into an empty folder is never moved, so LoopNum stops advancing and this loop
-                ' keeps creating empty folders. BySMinSize, checked in Data, exists for this case.
+                ' An empty folder takes the next file whatever its size, so a file as large as
+                ' BySSize, or larger, gets a folder of its own and LoopNum always advances.
                 While LoopNum <> FileList.Count
                     ' Normal mode doesn't know the final folder count, so numbers are padded to a
                     ' fixed five digits ("Folder 00001"), not to the width of MastNumFToCreate as
@@ -542,10 +541,11 @@ Public Class Folder_Axe
                         ' VB's And evaluates both sides, so once LoopNum equals FileList.Count,
                         ' FileSize(LoopNum) is out of range and throws. The outer Catch below
                         ' absorbs that, and that is how the loop for the last folder ends. A file
-                        ' is added only while the running total stays strictly below BySSize.
+                        ' is added to a folder that is empty or while the running total stays
+                        ' strictly below BySSize.
                         ' Example: with a limit of 100 and files of 60, 50 and 30, the first
                         ' folder gets the 60 and the second gets the 50 and the 30.
-                        Do While LoopNum <> FileList.Count And SizeCount + FileSize(LoopNum) < BySSize
+                        Do While LoopNum <> FileList.Count And (SizeCount = 0 Or SizeCount + FileSize(LoopNum) < BySSize)
                             'Increases each time as long as both the number of files in this folder and total number
                             'of files being processed has not been reached and the file size of the calculated size
                             'of the next file (by order in FileList) and the size limit (BySSize) isn't greater than
@@ -571,9 +571,9 @@ Public Class Folder_Axe
                     SizeCount = Nothing
                 End While
             Case "Compact"
-                ' Compact mode uses only the MastNumFToCreate folders made here and never adds
-                ' one. CreatedFolders must be empty beforehand so that its indexes line up with
-                ' FoldSizes.
+                ' Compact mode starts with the MastNumFToCreate folders made here and adds the
+                ' next one when no folder has room for a file. CreatedFolders must be empty
+                ' beforehand so that its indexes line up with FoldSizes.
                 CreateFolders()
                 'A boolean that states when a file has been placed in the acceptable folder.
                 Dim TooF As Boolean = False
@@ -588,12 +588,28 @@ Public Class Folder_Axe
 
                 For Each Item As String In FileList 'FileList is a list of files to process.
                     Do Until TooF = True
+                        If CurrentFolder = CreatedFolders.Count Then
+                            ' No folder made so far has room for this file, so the next one is
+                            ' made, numbered and padded like those of CreateFolders.
+                            Dim FP As String = FPath & "\" & txtFNames.Text & Space(1) & (CreatedFolders.Count + 1).ToString.PadLeft(MastNumFToCreate.ToString.Length, "0")
+                            Try
+                                Directory.CreateDirectory(FP)
+                            Catch ex As Exception
+                                LogWrite("Error creating folders. Please see below for more information.", True)
+                                LogWrite(ex.Message)
+                                LogWrite("If the above wasn't enough to help you correct the problem, please copy this whole log, and paste it into the contact form on http://downloads.example.", True)
+                                Exit Sub
+                            End Try
+                            CreatedFolders.Add(FP)
+                            ReDim Preserve FoldSizes(CurrentFolder)
+                        End If
                         If FoldSizes(CurrentFolder) < BySSize Then
                             ' FileList holds unique full paths, so IndexOf(Item) gives this file's
                             ' index in the parallel FileSize list. This is a first fit: with a
                             ' limit of 100 and files of 60, 50 and 30, the 50 goes to the second
-                            ' folder and the 30 goes back into the first, making 90.
-                            If FoldSizes(CurrentFolder) + FileSize(FileList.IndexOf(Item)) < BySSize Then
+                            ' folder and the 30 goes back into the first, making 90. An empty
+                            ' folder takes any file.
+                            If FoldSizes(CurrentFolder) = 0 Or FoldSizes(CurrentFolder) + FileSize(FileList.IndexOf(Item)) < BySSize Then
                                 '^^ Looks for an applicable folder to place file in.
                                 'The two sections of the "if" statement listed immediately above compose of: 
                                 'Clause 1:     If the size of the current folder (index found by comparing name of folder 

@@ -58,6 +58,33 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Public Sub NormalSizeSplitGivesAFileAsLargeAsTheLimitAnEmptyFolderOfItsOwn()
+        Using P As New Program()
+            Dim Folder = P.MakeFolder("big", "small")
+            Dim Order = Program.ListOrder(Folder, 1024 * 1024, 100 * 1024)
+            P.Choose(Folder)
+            P.Split(P.Form.tbpBySize, Sub() P.Form.ByStxtSize.Text = "1")
+            Assert.Equal({"Folder 00001", "Folder 00002"}, Order.Select(Function(F) Program.Placed(Folder)(F)))
+            Assert.Equal({"Folder 00001", "Folder 00002"}, Program.Subfolders(Folder))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CompactSizeSplitMakesTheNextFolderWhenNoneHasRoomAndAnEmptyOneTakesAnyFile()
+        Using P As New Program()
+            Dim Folder = P.MakeFolder("a", "b", "c", "d")
+            Dim Order = Program.ListOrder(Folder, 1024 * 1024, 600 * 1024, 600 * 1024, 600 * 1024)
+            P.Choose(Folder)
+            P.Split(P.Form.tbpBySize, Sub()
+                                          P.Form.BySradCompact.PerformClick()
+                                          P.Form.ByStxtSize.Text = "1"
+                                      End Sub)
+            Assert.Contains("> 3 folders will be created.", P.Log)
+            Assert.Equal({"Folder 1", "Folder 2", "Folder 3", "Folder 4"}, Order.Select(Function(F) Program.Placed(Folder)(F)))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub NameSplitWithZeroCharactersPutsEveryFileInOneFolder()
         Using P As New Program()
             Dim Folder = P.MakeFolder("a.txt", "B.md")

@@ -383,10 +383,10 @@ Public Class Folder_Axe
 
                 Select Case BySbtnUnit.Text 'Sets the value of BySSize based on the chosen unit of measurement.
                     Case "KB"
-                        ' The threshold is rounded the same way as BySMinSizeText, so the figures
-                        ' shown match the figures checked. Example: a 5,242,880-byte file gives
-                        ' 5120 KB, 5 MB and 0.005 GB.
-                        If Val(ByStxtSize.Text) < Math.Round((BySMinSize / 1024), 3) Then
+                        ' The threshold is the largest file's exact size in the unit, not the figure
+                        ' of BySMinSizeText rounded to three places. Example: a 1,049,000-byte file
+                        ' shows as 1 MB, yet a limit of 1 MB is below it and refused.
+                        If Val(ByStxtSize.Text) < BySMinSize / 1024 Then
                             LogWrite("Error: The value for the size limit you entered is too small. Make sure it isn't lower than the size of your largest file. (See the blue text)", True)
                             Return 0
                         End If
@@ -396,14 +396,14 @@ Public Class Folder_Axe
                         BySSize = Val(ByStxtSize.Text) * BySSizeMult
                         Return 1
                     Case "MB"
-                        If Val(ByStxtSize.Text) < Math.Round((BySMinSize / 1048576), 3) Then
+                        If Val(ByStxtSize.Text) < BySMinSize / 1048576 Then
                             LogWrite("Error: The value for the size limit you entered is too small. Make sure it isn't lower than the size of your largest file. (See the red text)", True)
                             Return 0
                         End If
                         BySSize = Val(ByStxtSize.Text) * BySSizeMult
                         Return 1
                     Case "GB"
-                        If Val(ByStxtSize.Text) < Math.Round((BySMinSize / 1073741824), 3) Then
+                        If Val(ByStxtSize.Text) < BySMinSize / 1073741824 Then
                             LogWrite("Error: The value for the size limit you entered is too small. Make sure it isn't lower than the size of your largest file. (See the red text)", True)
                             Return 0
                         End If

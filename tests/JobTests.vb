@@ -199,6 +199,7 @@ Public Class JobTests
             Refused(P.Form.tbpByAmount, Sub() P.Form.ByAtxtNumFiles.Text = "0", "Error: The value for ""Number of files per folder"" must be greater than zero.")
             Refused(P.Form.tbpBySize, Sub() P.Form.ByStxtSize.Text = "-1", "Error: The value for each folder's size limit must be greater than one.")
             Refused(P.Form.tbpBySize, Sub() P.Form.ByStxtSize.Text = "0.5", TooSmall & " (See the red text)")
+            Refused(P.Form.tbpBySize, Sub() P.Form.ByStxtSize.Text = "0.572", TooSmall & " (See the red text)")
             Refused(P.Form.tbpBySize, Sub()
                                           P.Form.BySbtnUnit.PerformClick()
                                           P.Form.ByStxtSize.Text = "0.0005"

@@ -453,6 +453,9 @@ Public Class Folder_Axe
         'determined by amount.
 
         CreateFolders()
+        ' CreateFolders adds only the folders it made, so fewer than planned means it failed and
+        ' has logged why. The split stops there, as on a failed move.
+        If CreatedFolders.Count < MastNumFToCreate Then Exit Sub
 
         LogWrite("Now moving files to new folders. Please be patient, this may take some time depending on the number of files being moved.")
 
@@ -575,6 +578,7 @@ Public Class Folder_Axe
                 ' next one when no folder has room for a file. CreatedFolders must be empty
                 ' beforehand so that its indexes line up with FoldSizes.
                 CreateFolders()
+                If CreatedFolders.Count < MastNumFToCreate Then Exit Sub
                 'A boolean that states when a file has been placed in the acceptable folder.
                 Dim TooF As Boolean = False
 
@@ -895,7 +899,7 @@ Public Class Folder_Axe
                 Exit Sub
             End Try
             ' A path is added only after its folder exists. If a creation fails, the list holds
-            ' only the folders made so far.
+            ' only the folders made so far, and the callers stop.
             CreatedFolders.Add(FP)
         Next
         LogWrite("Folders created.")

@@ -131,6 +131,11 @@ Public Class RuleTests
             Assert.DoesNotContain("> Finished. Number of folders created", P.Log)
             Assert.Equal("", Program.Placed(Folder)("Miscellaneous Folder"))
             Assert.Equal(Folder, P.Run(Function() P.Form.txtFolderPath.Text))
+            Folder = P.MakeFolder("Folder 1", "a")
+            P.Choose(Folder)
+            P.Split(P.Form.tbpByAmount, Sub() P.Form.ByAtxtNumFiles.Text = "1")
+            Assert.EndsWith("paste it into the contact form on http://downloads.example.", P.Log)
+            Assert.Equal(Folder, P.Run(Function() P.Form.txtFolderPath.Text))
         End Using
     End Sub
 End Class

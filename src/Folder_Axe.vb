@@ -418,6 +418,10 @@ Public Class Folder_Axe
                     LogWrite("Error: Number must be an integer.", True)
                     Return 0
                 End If
+                If Val(ByNtxtNumChars.Text) < 0 Then 'A negative count has no characters to take.
+                    LogWrite("Error: Number must be zero or greater.", True)
+                    Return 0
+                End If
                 ByNNumChars = Val(ByNtxtNumChars.Text)
                 Return 1
             Case "By File Type"

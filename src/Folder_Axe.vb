@@ -859,25 +859,24 @@ Public Class Folder_Axe
 
     ''' <summary>
     ''' The first matching list wins, so an extension in two lists, such as ".ogx" in ByFG_WCP and
-    ''' ByFG_VS, returns "Web, Coding, and Programs". Matching is exact and case-sensitive, so
-    ''' ".JPG" doesn't match ".jpg" and lands in Miscellaneous. The returned name becomes the folder
-    ''' prefix.
+    ''' ByFG_VS, returns "Web, Coding, and Programs". Matching ignores case, as extensions do, so
+    ''' ".JPG" matches ".jpg" and lands in Images. The returned name becomes the folder prefix.
     ''' </summary>
     Public Function GetGroup(ByVal ItemExt As String) As String
         'The purpose of this function is to determine whether or not the file-type of the file acted upon 
         'is an extension of a group. If it is not, the file is moved to a folder with the title "Miscellaneous".
-        If ByFG_ADI.Contains(ItemExt) Then
+        If ByFG_ADI.Contains(ItemExt, StringComparer.OrdinalIgnoreCase) Then
             'ByFG stands for By File Group.
             Return "Archives and Disc Images"
-        ElseIf ByFG_Docs.Contains(ItemExt) Then
+        ElseIf ByFG_Docs.Contains(ItemExt, StringComparer.OrdinalIgnoreCase) Then
             Return "Documents"
-        ElseIf ByFG_WCP.Contains(ItemExt) Then
+        ElseIf ByFG_WCP.Contains(ItemExt, StringComparer.OrdinalIgnoreCase) Then
             Return "Web, Coding, and Programs"
-        ElseIf ByFG_Img.Contains(ItemExt) Then
+        ElseIf ByFG_Img.Contains(ItemExt, StringComparer.OrdinalIgnoreCase) Then
             Return "Images"
-        ElseIf ByFG_VS.Contains(ItemExt) Then
+        ElseIf ByFG_VS.Contains(ItemExt, StringComparer.OrdinalIgnoreCase) Then
             Return "Videos and Subtitles"
-        ElseIf ByFG_Aud.Contains(ItemExt) Then
+        ElseIf ByFG_Aud.Contains(ItemExt, StringComparer.OrdinalIgnoreCase) Then
             Return "Audio"
         Else
             Return "Miscellaneous"

@@ -109,15 +109,15 @@ Public Class RuleTests
     End Sub
 
     <Fact>
-    Public Sub FileGroupTakesTheFirstMatchingGroupAndCountsCaseMismatchesAsUnknown()
+    Public Sub FileGroupTakesTheFirstMatchingGroupIgnoringCaseAndCountsTheUnknown()
         Using P As New Program()
             Dim Folder = P.MakeFolder("a.ogx", "b.JPG", "c", "d.tar.gz")
             P.Choose(Folder)
             P.Split(P.Form.tbpByFileGroup)
             Dim Placed = Program.Placed(Folder)
-            Assert.Equal({"Web, Coding, and Programs Folder", "Miscellaneous Folder", "Miscellaneous Folder", "Archives and Disc Images Folder"},
+            Assert.Equal({"Web, Coding, and Programs Folder", "Images Folder", "Miscellaneous Folder", "Archives and Disc Images Folder"},
                          {Placed("a.ogx"), Placed("b.JPG"), Placed("c"), Placed("d.tar.gz")})
-            Assert.True(P.IsRed("While moving files, Folder Axe came across 2 file(s) with file types it didn't recognize."))
+            Assert.True(P.IsRed("While moving files, Folder Axe came across 1 file(s) with file types it didn't recognize."))
         End Using
     End Sub
 

@@ -101,8 +101,9 @@ Public Class Folder_Axe
             rtxtLog.SelectionColor = Color.Red
             rtxtLog.SelectionProtected = True
         End If
-        'Now scroll down to the end, where the next line starts in the log's own colour.
+        'Now scroll down to the end, where the next line starts unprotected, in the log's own colour.
         rtxtLog.SelectionStart = rtxtLog.Text.Length
+        rtxtLog.SelectionProtected = False
         rtxtLog.SelectionColor = rtxtLog.ForeColor
     End Sub
 

@@ -384,10 +384,11 @@ Public Class Folder_Axe
 
                 Select Case BySbtnUnit.Text 'Sets the value of BySSize based on the chosen unit of measurement.
                     Case "KB"
-                        ' The threshold is the largest file's exact size in the unit, not the figure
-                        ' of BySMinSizeText rounded to three places. Example: a 1,049,000-byte file
-                        ' shows as 1 MB, yet a limit of 1 MB is below it and refused.
-                        If Val(ByStxtSize.Text) < BySMinSize / 1024 Then
+                        ' The limit is checked in whole bytes, as BySSize holds it, against the largest
+                        ' file, not against the figures of BySMinSizeText rounded to three places.
+                        ' Example: a 1,049,000-byte file shows as 1024.414 KB and 1 MB. 1024.414 KB
+                        ' makes 1,049,000 bytes and passes, but 1 MB is 1,048,576 and is refused.
+                        If CLng(Val(ByStxtSize.Text) * BySSizeMult) < BySMinSize Then
                             LogWrite("Error: The value for the size limit you entered is too small. Make sure it isn't lower than the size of your largest file. (See the blue text)", True)
                             Return 0
                         End If
@@ -397,14 +398,14 @@ Public Class Folder_Axe
                         BySSize = Val(ByStxtSize.Text) * BySSizeMult
                         Return 1
                     Case "MB"
-                        If Val(ByStxtSize.Text) < BySMinSize / 1048576 Then
+                        If CLng(Val(ByStxtSize.Text) * BySSizeMult) < BySMinSize Then
                             LogWrite("Error: The value for the size limit you entered is too small. Make sure it isn't lower than the size of your largest file. (See the red text)", True)
                             Return 0
                         End If
                         BySSize = Val(ByStxtSize.Text) * BySSizeMult
                         Return 1
                     Case "GB"
-                        If Val(ByStxtSize.Text) < BySMinSize / 1073741824 Then
+                        If CLng(Val(ByStxtSize.Text) * BySSizeMult) < BySMinSize Then
                             LogWrite("Error: The value for the size limit you entered is too small. Make sure it isn't lower than the size of your largest file. (See the red text)", True)
                             Return 0
                         End If

@@ -586,7 +586,7 @@ Public Class Folder_Axe
                 CreateFolders()
                 If CreatedFolders.Count < MastNumFToCreate Then Exit Sub
                 'A boolean that states when a file has been placed in the acceptable folder.
-                Dim TooF As Boolean = False
+                Dim FilePlaced As Boolean = False
 
                 'A number counter used to set the index CurrentFolder to the first folder in line to accept files.
                 Dim CurrentFolder As Integer = 0
@@ -597,7 +597,7 @@ Public Class Folder_Axe
                 'of processing.
 
                 For Each Item As String In FileList 'FileList is a list of files to process.
-                    Do Until TooF = True
+                    Do Until FilePlaced = True
                         If CurrentFolder = CreatedFolders.Count Then
                             ' No folder made so far has room for this file, so the next one is
                             ' made, numbered and padded like those of CreateFolders.
@@ -639,7 +639,7 @@ Public Class Folder_Axe
                                 End Try
                                 FoldSizes(CurrentFolder) += FileSize(FileList.IndexOf(Item))
                                 'Add the size of the current file acted upon to the array holding the size of each folder.
-                                TooF = True
+                                FilePlaced = True
                             Else
                                 CurrentFolder += 1
                             End If
@@ -648,7 +648,7 @@ Public Class Folder_Axe
                         End If
                     Loop
 
-                    TooF = False
+                    FilePlaced = False
                     ' Restarting at folder 0 for every file is what makes this a first fit: each
                     ' file goes to the lowest-numbered folder that still has room.
                     CurrentFolder = 0

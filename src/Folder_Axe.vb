@@ -629,7 +629,7 @@ Public Class Folder_Axe
                                 '              comparing name of file in FileList to createdfolders) added onto the next
                                 '              file in FileList to process is less than the max size or will not exceed it.
                                 Try
-                                    File.Move(Item.ToString, CreatedFolders(CurrentFolder) & "\" & My.Computer.FileSystem.GetName(Item.ToString))
+                                    File.Move(Item, CreatedFolders(CurrentFolder) & "\" & My.Computer.FileSystem.GetName(Item))
                                     '^^ Move the file 
                                 Catch ex As Exception
                                     LogWrite("Error moving files. Please see below for more information.", True)

@@ -503,9 +503,6 @@ Public Class Folder_Axe
 
     'SPLIT BY SIZE CODE FOLLOWS
     Public Sub SplitBySize()
-        Dim BySCreatedFolders As New List(Of String)  'Created Folders is accessible globally, however, it is not necessary
-        '                                           'to use the global variable as the number of files
-        '                                           and folders created varies sorting mode.
         Dim LoopNum As Integer = 0                  'Number used in both sort modes to move the current file in line
         '                                           'in FileList and Created Folders to the next when appropriate.
         Dim SizeCount As Long = 0                   'Counts the size of files added to a folder. 

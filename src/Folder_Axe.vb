@@ -7,7 +7,7 @@ Public Class Folder_Axe
     Dim FoldSize As Long    'The size in bytes of the folder that's being processed.
     Public Ver As String = "Folder Axe - 3.0"   'The current version of Folder Axe
     Public NewVer As String                     'The latest version of Folder Axe (by the online program_versions.txt file)
-    Dim VerIndex As Integer = 0                 'Line number in versions.txt that has latest version for comparison against versions.txt file.
+    Dim VerIndex As Integer = 0                 'Line number in program_versions.txt that has the latest version, for comparison against Ver.
 
     Dim MastNumFToCreate As Integer             'The final number of folders to create in the date-time that the button is clicked. 
     Dim SplitType As String                     'The current split type

@@ -84,8 +84,8 @@ Public Class Folder_Axe
                                 ".m4a", ".mka", ".mp2", ".mp1", ".mp2a", ".mp3", ".mp4a", ".mp4b", ".mpa", ".mpa2", ".oga", ".ogg",
                                 ".pac", ".ra", ".rawa", ".rma", ".snd", ".vox", ".wav", ".wave", ".wma", ".midi", ".mid", ".ape"}
 
-    'What to run upon loading the form. 
-    Private Sub Folder_Axe_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    'What to run once the form has been shown. 
+    Private Sub Folder_Axe_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         LogWrite(Ver & " Started - http://downloads.example/")
         CheckVersion()
     End Sub
